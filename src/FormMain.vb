@@ -468,7 +468,7 @@ Partial Public Class FormMain
     Private Sub FormMain_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' Runs on Shown rather than Load, so the about dialog opens over the main form once that
         ' form is visible.
-        If RegistryTools.RegistryGetValue(Of Boolean)("NotifyState", True) Then
+        If RegistryTools.RegistryGetValue("NotifyState", True) Then
             FormAbout.ShowDialog()
         End If
     End Sub
