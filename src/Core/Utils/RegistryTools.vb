@@ -40,7 +40,7 @@ Namespace Core.Utils
 		''' </summary>
 		Public Sub RegistrySetValue (ByVal valName As String, ByVal valData As Boolean)		
 			Registry_ValueInit
-			My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True).SetValue (valName, CInt(valData), RegistryValueKind.String)
+			My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True).SetValue (valName, CStr(CInt(valData)), RegistryValueKind.String)
 			Return
 		End Sub
 		
