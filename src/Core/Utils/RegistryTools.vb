@@ -11,26 +11,38 @@ Namespace Core.Utils
 		''' is created first because the program key lives under it.
 		''' </summary>
 		Private Sub Registry_ValueInit()
-			IF not My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True) Is NOTHING Then Return 
-			If My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany, True) Is NOTHING then 
-				My.Computer.Registry.CurrentUser.OpenSubKey (PathBase, True).CreateSubKey (PathCompany)
-				My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany, True).CreateSubKey (PathProg)
-				Return   
-			end if
-			' Reached when the company key exists but the program key does not.
-			My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany, True).CreateSubKey (PathProg, RegistryKeyPermissionCheck.ReadWriteSubTree)
+			Using keyProg = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True)
+				IF not keyProg Is NOTHING Then Return 
+			End Using
+			Using keyCompany = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany, True)
+				If keyCompany Is NOTHING then 
+					Using keyBase = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase, True)
+						keyBase.CreateSubKey (PathCompany).Close
+					End Using
+					Using keyNew = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany, True)
+						keyNew.CreateSubKey (PathProg).Close
+					End Using
+					Return   
+				end if
+				' Reached when the company key exists but the program key does not.
+				keyCompany.CreateSubKey (PathProg, RegistryKeyPermissionCheck.ReadWriteSubTree).Close
+			End Using
 			Return
 		End Sub
 		
 		Public Sub RegistrySetValue (ByVal valName As String, ByVal valData As Integer)		
 			Registry_ValueInit
-			My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True).SetValue (valName, valData, RegistryValueKind.DWord)
+			Using key = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True)
+				key.SetValue (valName, valData, RegistryValueKind.DWord)
+			End Using
 			Return
 		End Sub
 		
 		Public Sub RegistrySetValue (ByVal valName As String, ByVal valData As String)		
 			Registry_ValueInit
-			My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True).SetValue (valName, valData, RegistryValueKind.String)
+			Using key = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True)
+				key.SetValue (valName, valData, RegistryValueKind.String)
+			End Using
 			Return
 		End Sub
 		
@@ -40,7 +52,9 @@ Namespace Core.Utils
 		''' </summary>
 		Public Sub RegistrySetValue (ByVal valName As String, ByVal valData As Boolean)		
 			Registry_ValueInit
-			My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True).SetValue (valName, CStr(CInt(valData)), RegistryValueKind.String)
+			Using key = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True)
+				key.SetValue (valName, CStr(CInt(valData)), RegistryValueKind.String)
+			End Using
 			Return
 		End Sub
 		
