@@ -13,18 +13,18 @@ Partial Public Class FormMain
     Private Const TransmissionAutomatic As String = "Automatic"
     Private ReadOnly _bytesOfCoding As List(Of Byte) = New List(Of Byte)()
 
-    Private Shared Sub UpdateCursorPostion(ByRef txtbx As TextBox)
+    Private Shared Sub UpdateCursorPosition(ByRef txtbx As TextBox)
         txtbx.SelectionStart = txtbx.Text.Length
         txtbx.ScrollToCaret()
         txtbx.Refresh()
     End Sub
 
     ''' <summary>
-    ''' Mirrors the bit order rather than inverting the bits: bit 0 goes to bit 7, bit 1 to bit 6
+    ''' Mirrors the bit order: bit 0 goes to bit 7, bit 1 to bit 6
     ''' and so on. For example &amp;H28 (bits 3 and 5) becomes &amp;H14, and &amp;H83 becomes
     ''' &amp;HC1.
     ''' </summary>
-    Private Shared Function GetInverted(ByRef vl As Byte) As Byte
+    Private Shared Function GetMirrored(ByRef vl As Byte) As Byte
         Dim rs As Byte = &H0
         If (vl And &H1) = &H1 Then rs = CByte(rs Or &H80)
         If (vl And &H2) = &H2 Then rs = CByte(rs Or &H40)
@@ -41,7 +41,7 @@ Partial Public Class FormMain
         ' Assigning Text moves the caret back to the start. Typing would then insert characters in
         ' front of the existing text unless the caret is moved back to the end.
         TextBoxVin.Text = TextBoxVin.Text.ToUpper()
-        Call UpdateCursorPostion(TextBoxVin)
+        Call UpdateCursorPosition(TextBoxVin)
         If (RegExTools.IsVinString(TextBoxVin.Text)) Then
             TextBoxVin.ForeColor = Color.Green
             ' Fields are enabled or disabled before the recalculation. With an invalid VIN the
@@ -61,8 +61,8 @@ Partial Public Class FormMain
     ''' </summary>
     Private Sub VisualizeCoding()
         TextBoxCoding.Text = ""
-        For Each codeClass As Byte In _bytesOfCoding
-            TextBoxCoding.Text &= codeClass.ToString("X2")
+        For Each codeByte As Byte In _bytesOfCoding
+            TextBoxCoding.Text &= codeByte.ToString("X2")
         Next
     End Sub
 
@@ -291,7 +291,7 @@ Partial Public Class FormMain
         Call VisualizeCoding()
     End Sub
 
-    Private Sub ComboBoxDeactivationMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxOptions.SelectedIndexChanged
+    Private Sub ComboBoxOptions_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxOptions.SelectedIndexChanged
         Call CalculateCoding()
         Call VisualizeCoding()
     End Sub
@@ -335,13 +335,13 @@ Partial Public Class FormMain
             _bytesOfCoding(7) = _selectedCar.GetVin(TextBoxVin, 7)
             ' Reads byte 0 as it was just set above. Moving this line above its source would
             ' mirror the value from the previous calculation.
-            _bytesOfCoding(8) = GetInverted(_bytesOfCoding(0))
+            _bytesOfCoding(8) = GetMirrored(_bytesOfCoding(0))
             _bytesOfCoding(9) = _selectedCar.GetVin(TextBoxVin, 9)
-            _bytesOfCoding(10) = GetInverted(_bytesOfCoding(2))
+            _bytesOfCoding(10) = GetMirrored(_bytesOfCoding(2))
             _bytesOfCoding(11) = _selectedCar.GetVin(TextBoxVin, 11)
-            _bytesOfCoding(12) = GetInverted(_bytesOfCoding(4))
+            _bytesOfCoding(12) = GetMirrored(_bytesOfCoding(4))
             _bytesOfCoding(13) = _selectedCar.GetVin(TextBoxVin, 13)
-            _bytesOfCoding(14) = GetInverted(_bytesOfCoding(6))
+            _bytesOfCoding(14) = GetMirrored(_bytesOfCoding(6))
             _bytesOfCoding(15) = _selectedCar.GetEngine(ComboBoxEngineType)
 
             Dim option1 As Byte = &H0

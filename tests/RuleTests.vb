@@ -5,9 +5,9 @@ Imports ESPcalculator.Core.Utils
 Public Class RuleTests
     <Fact>
     Public Sub MirroredBytesReverseTheBitOrder()
-        Dim getInverted = GetType(FormMain).GetMethod("GetInverted", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim getMirrored = GetType(FormMain).GetMethod("GetMirrored", BindingFlags.NonPublic Or BindingFlags.Static)
         For bit = 0 To 7
-            Assert.Equal(CByte(1 << (7 - bit)), getInverted.Invoke(Nothing, {CByte(1 << bit)}))
+            Assert.Equal(CByte(1 << (7 - bit)), getMirrored.Invoke(Nothing, {CByte(1 << bit)}))
         Next
     End Sub
 
