@@ -366,9 +366,9 @@ Partial Public Class FormMain
 
             ' The flags use separate bits, so adding them works like Or as long as the option code
             ' leaves those bits clear. For example an option code of &H10 with all three boxes
-            ' ticked gives &H17. A sum above 255 makes CByte raise an OverflowException.
-            _bytesOfCoding(16) = CByte(_selectedCar.GetOptions1(ComboBoxOptions) + option1)
-            _bytesOfCoding(17) = CByte(_selectedCar.GetOptions2() + option2)
+            ' ticked gives &H17. A sum above 255 raises an OverflowException.
+            _bytesOfCoding(16) = _selectedCar.GetOptions1(ComboBoxOptions) + option1
+            _bytesOfCoding(17) = _selectedCar.GetOptions2() + option2
         End If
     End Sub
 

@@ -11,7 +11,6 @@ Namespace Core.DataTypes
 		Protected Friend Code As Byte = 0
 		
 		Protected Friend Sub New (ByVal cd As Byte, ByVal dscrptn As String)
-			MyBase.New
 			Me.Code = cd
 			Me.Description = dscrptn
 		End Sub
@@ -35,8 +34,6 @@ Namespace Core.DataTypes
 		Protected Friend ReadOnly Options2 As New List(Of SubCode)
 		
 		Protected Friend Sub New ()
-			MyBase.New
-			
 		End Sub
 		
 		''' <summary>
@@ -46,7 +43,6 @@ Namespace Core.DataTypes
 		''' </summary>
 		Protected Friend Sub New (ByVal nm as String, ByVal bt0 As Byte, ByVal bt1 As Byte, ByVal bt3 As Byte, ByVal bt6 As Byte, ByVal trnsmssn As List(Of SubCode), ByVal brks As List(Of SubCode),
 		                          ByVal vnmsk() As Byte, ByVal ngn As List(Of SubCode), ByVal pt1 As List(Of SubCode), ByVal pt2 As List(Of SubCode))
-			MyBase.New
 			Me.Model = nm
 			Do
 				Me._defaultCoding.Add(0)
@@ -179,15 +175,15 @@ Namespace Core.DataTypes
 			
 			Select Case idx
 				Case 5 
-					return (cbyte(GetVinDigit(txtbx.Text, 12) + _vinMask(0)))
+					return (GetVinDigit(txtbx.Text, 12) + _vinMask(0))
 				Case 7
-					return (cbyte(GetVinDigit(txtbx.Text, 13) + _vinMask(1)))
+					return (GetVinDigit(txtbx.Text, 13) + _vinMask(1))
 				Case 9
-					return (cbyte(GetVinDigit(txtbx.Text, 14) + _vinMask(2)))
+					return (GetVinDigit(txtbx.Text, 14) + _vinMask(2))
 				Case 11
-					return (cbyte(GetVinDigit(txtbx.Text, 15) + _vinMask(3)))
+					return (GetVinDigit(txtbx.Text, 15) + _vinMask(3))
 				Case 13
-					return (cbyte(GetVinDigit(txtbx.Text, 16) + _vinMask(4)))
+					return (GetVinDigit(txtbx.Text, 16) + _vinMask(4))
 				Case Else
 					return (0)
 			End Select

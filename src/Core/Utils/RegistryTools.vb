@@ -27,7 +27,6 @@ Namespace Core.Utils
 				' Reached when the company key exists but the program key does not.
 				keyCompany.CreateSubKey (PathProg, RegistryKeyPermissionCheck.ReadWriteSubTree).Close
 			End Using
-			Return
 		End Sub
 		
 		Public Sub RegistrySetValue (ByVal valName As String, ByVal valData As Integer)		
@@ -35,7 +34,6 @@ Namespace Core.Utils
 			Using key = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True)
 				key.SetValue (valName, valData, RegistryValueKind.DWord)
 			End Using
-			Return
 		End Sub
 		
 		Public Sub RegistrySetValue (ByVal valName As String, ByVal valData As String)		
@@ -43,7 +41,6 @@ Namespace Core.Utils
 			Using key = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True)
 				key.SetValue (valName, valData, RegistryValueKind.String)
 			End Using
-			Return
 		End Sub
 		
 		''' <summary>
@@ -55,7 +52,6 @@ Namespace Core.Utils
 			Using key = My.Computer.Registry.CurrentUser.OpenSubKey (PathBase & "\" & PathCompany & "\" & PathProg, True)
 				key.SetValue (valName, CStr(CInt(valData)), RegistryValueKind.String)
 			End Using
-			Return
 		End Sub
 		
 		''' <summary>
@@ -78,7 +74,7 @@ Namespace Core.Utils
 		''' Lets every reader return def instead of converting Nothing.
 		''' </summary>
 		Private Function RegistryIsValueExist (ByVal valName As String) As Boolean
-			Return (if(Not My.Computer.Registry.GetValue ("HKEY_CURRENT_USER\Software\GarreNor\ESPcalculator", valName, nothing) Is Nothing, True, False))
+			Return (Not My.Computer.Registry.GetValue ("HKEY_CURRENT_USER\Software\GarreNor\ESPcalculator", valName, nothing) Is Nothing)
 		End Function
 		
 	End Module
